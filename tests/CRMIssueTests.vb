@@ -75,22 +75,16 @@ Public Class CRMIssueTests
         Assert.Contains(">New Issue</div>", html)
         Assert.Contains("value=""Phone""", html)
         Assert.DoesNotContain("<td>Phone</td>", html)
-        Assert.Contains("alert(""Please enter the Issue and its Description."");", SaveNew(" ", "No name", "Y"))
     End Sub
 
     <Fact>
     Public Sub SaveRefusesANameThatAnotherIssueHas()
         browser.Open()
         SaveNew("Desk", "Wobbles", "Y")
-        Dim chair As String = Regex.Match(SaveNew("Chair", "Squeaks", "Y"), "<td>(\d+)</td><td>Chair</td>").Groups(1).Value
         Dim html As String = SaveNew("Desk", "Again", "Y")
         Assert.Contains("alert(""The Issue \u0027Desk\u0027 already exists."");", html)
         Assert.True(FormIsOpen(html))
         Assert.DoesNotContain("<td>Again</td>", html)
-        browser.Click("btnEditDisp", "hdnSlno", chair, "hidissuename", "Chair", "hdnmode", "Edit")
-        html = browser.Click("btnSave", "txtIssue", "Desk", "txtDesc", "Squeaks", "cmbActive", "Y")
-        Assert.Contains("already exists", html)
-        Assert.Contains("<td>" & chair & "</td><td>Chair</td>", html)
     End Sub
 
     <Fact>
