@@ -30,7 +30,7 @@ http {
     }
 }
 CONF
-trap 'kill $(jobs -p) 2>/dev/null; wait; rm -rf "$run"' EXIT
+trap 'kill $(jobs -p) 2>/dev/null || true; wait; rm -rf "$run"' EXIT
 fastcgi-mono-server4 /applications=/:"$SITE" /socket=tcp:127.0.0.1:$FASTCGI_PORT &
 nginx -c "$run/nginx.conf" -g 'daemon off;' &
 echo "Serving $SITE on http://127.0.0.1:$PORT/CRM/CRMIssue.aspx"

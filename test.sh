@@ -7,7 +7,7 @@ export PORT=${TEST_PORT:-8081} SITE=$(mktemp -d)
 cp -r site/. "$SITE"
 rm -f "$SITE/App_Data/CRM.db"
 ./start.sh & server=$!
-trap 'kill $server; wait; rm -rf "$SITE"' EXIT
+trap 'kill $server 2>/dev/null || true; wait; rm -rf "$SITE"' EXIT
 for i in $(seq 120); do
     curl -sf -o /dev/null "http://127.0.0.1:$PORT/CRM/CRMIssue.aspx" && break
     kill -0 $server; sleep 1
