@@ -208,12 +208,9 @@ Public Class crm_crmissue_aspx
         __ctrl.ID = "cmbActive"
         CType(__ctrl, IAttributeAccessor).SetAttribute("class", "NewText")
         CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width: 28%;")
-        Dim yesItem As ListItem = Me.__BuildControl__control4()
-        Dim noItem As ListItem
         Dim __parser As IParserAccessor = __ctrl
-        __parser.AddParsedSubObject(yesItem)
-        noItem = Me.__BuildControl__control5()
-        __parser.AddParsedSubObject(noItem)
+        __parser.AddParsedSubObject(Me.__BuildControl__control4())
+        __parser.AddParsedSubObject(Me.__BuildControl__control5())
         Return __ctrl
     End Function
 
@@ -250,30 +247,19 @@ Public Class crm_crmissue_aspx
         __ctrl.ID = "AddIssueDiv"
         CType(__ctrl, IAttributeAccessor).SetAttribute("class", "LGShadow LGBorder EntryDiv")
         CType(__ctrl, IAttributeAccessor).SetAttribute("style", "width: 35%; height: 150px; min-height: 35%; overflow-y: auto; margin-top: -27%; display: none")
-        Dim titleDiv As HtmlGenericControl
-        Dim issueText As HtmlInputText
-        Dim descText As HtmlTextArea
-        Dim activeSelect As HtmlSelect
-        Dim saveButton As Button, closeButton As Button
         Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(0, 424, True))
-        titleDiv = Me.__BuildControldivTitle()
-        __parser.AddParsedSubObject(titleDiv)
+        __parser.AddParsedSubObject(Me.__BuildControldivTitle())
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(424, 441, True))
-        issueText = Me.__BuildControltxtIssue()
-        __parser.AddParsedSubObject(issueText)
+        __parser.AddParsedSubObject(Me.__BuildControltxtIssue())
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(865, 349, True))
-        descText = Me.__BuildControltxtDesc()
-        __parser.AddParsedSubObject(descText)
+        __parser.AddParsedSubObject(Me.__BuildControltxtDesc())
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1214, 338, True))
-        activeSelect = Me.__BuildControlcmbActive()
-        __parser.AddParsedSubObject(activeSelect)
+        __parser.AddParsedSubObject(Me.__BuildControlcmbActive())
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(1552, 441, True))
-        saveButton = Me.__BuildControlbtnSave()
-        __parser.AddParsedSubObject(saveButton)
+        __parser.AddParsedSubObject(Me.__BuildControlbtnSave())
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                            "))
-        closeButton = Me.__BuildControlbtClose()
-        __parser.AddParsedSubObject(closeButton)
+        __parser.AddParsedSubObject(Me.__BuildControlbtClose())
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & vbCrLf & "                                        </td>" & vbCrLf & vbCrLf & "                                    </tr>" & vbCrLf & vbCrLf & "                                </table>" & vbCrLf & "                            </div>" & vbCrLf & "                        "))
         Return __ctrl
     End Function
@@ -323,11 +309,9 @@ Public Class crm_crmissue_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control3(ByVal __ctrl As Control)
-        Dim contentDiv As HtmlGenericControl
         Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            <div class="" LGShadow "" style=""margin-top: 20px; height:525px; width:100%;"">" & vbCrLf & "                "))
-        contentDiv = Me.__BuildControldivContent()
-        __parser.AddParsedSubObject(contentDiv)
+        __parser.AddParsedSubObject(Me.__BuildControldivContent())
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "            </div>" & vbCrLf & "        "))
     End Sub
 
@@ -349,10 +333,8 @@ Public Class crm_crmissue_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control6(ByVal __ctrl As UpdatePanelTriggerCollection)
-        Dim editTrigger As AsyncPostBackTrigger = Me.__BuildControl__control7()
-        __ctrl.Add(editTrigger)
-        Dim saveTrigger As AsyncPostBackTrigger = Me.__BuildControl__control8()
-        __ctrl.Add(saveTrigger)
+        __ctrl.Add(Me.__BuildControl__control7())
+        __ctrl.Add(Me.__BuildControl__control8())
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -368,15 +350,11 @@ Public Class crm_crmissue_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControlContent2(ByVal __ctrl As Control)
-        Dim loadMessage As UpdateProgress
-        Dim updatePanel As UpdatePanel
         Dim __parser As IParserAccessor = __ctrl
         __parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(3254, 1931, True))
-        loadMessage = Me.__BuildControldivLoadMessage()
-        __parser.AddParsedSubObject(loadMessage)
+        __parser.AddParsedSubObject(Me.__BuildControldivLoadMessage())
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "    "))
-        updatePanel = Me.__BuildControlUpdatePanel2()
-        __parser.AddParsedSubObject(updatePanel)
+        __parser.AddParsedSubObject(Me.__BuildControlUpdatePanel2())
         __parser.AddParsedSubObject(New LiteralControl(vbCrLf))
     End Sub
 
